@@ -1,0 +1,9 @@
+<Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+ Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Resources.Tools.StronglyTypedResourceBuilder", "4.0.0.0"),  _
+ Global.Microsoft.VisualBasic.HideModuleNameAttribute()>  _
+Friend Module Resources2
+
+    Private resourceMan As Global.System.Resources.ResourceManager
+
+    Private resourceCulture As Global.System.Globalization.CultureInfo
+End Module
