@@ -36,12 +36,12 @@ Friend Class Engine
         Document = New Part(GetType(DOM.IDocument), AddressOf Answer).GetTransparentProxy
         Body = New Part(GetType(DOM.IElement), AddressOf Answer).GetTransparentProxy : End Sub
 
-    Private Function Answer(ByVal Part As Type, ByVal Name As String, ByVal Args As Object()) As Object
+    Private Function Answer(ByVal Name As String, ByVal Args As Object()) As Object
         If Name.StartsWith("add_") Then
             Handlers(Name.Substring(4)) = [Delegate].Combine(If(Handlers.ContainsKey(Name.Substring(4)), Handlers(Name.Substring(4)), Nothing), Args(0))
         ElseIf Name = "Load" Then
-            Control = Control.FromHandle(Args(0)) : AddHandler Control.Paint, AddressOf Paint : Return True
-        ElseIf Name = "Go" AndAlso Part Is GetType(DOM.INavigation) AndAlso TypeOf Args(0) Is String Then
+            Control = Windows.Forms.Control.FromHandle(Args(0)) : AddHandler Control.Paint, AddressOf Paint : Return True
+        ElseIf Name = "Go" AndAlso TypeOf Args(0) Is String Then
             Address = Args(0) : Threading.ThreadPool.QueueUserWorkItem(AddressOf Fetch, Address)
         End If
         Select Case Name
@@ -93,16 +93,16 @@ Friend Class Part
     Inherits RealProxy
     Implements IRemotingTypeInfo
 
-    Private ReadOnly Answer As Func(Of Type, String, Object(), Object), Kind As Type
+    Private ReadOnly Answer As Func(Of String, Object(), Object)
 
-    Public Sub New(ByVal Kind As Type, ByVal Answer As Func(Of Type, String, Object(), Object))
-        MyBase.New(Kind) : Me.Kind = Kind : Me.Answer = Answer : End Sub
+    Public Sub New(ByVal Kind As Type, ByVal Answer As Func(Of String, Object(), Object))
+        MyBase.New(Kind) : Me.Answer = Answer : End Sub
 
     Public Overrides Function Invoke(ByVal Message As IMessage) As IMessage
         If TypeOf Message Is IConstructionCallMessage Then
             Return EnterpriseServicesHelper.CreateConstructionReturnMessage(Message, GetTransparentProxy)
         End If
-        Dim [Call] As IMethodCallMessage = Message, Result = Answer(Kind, [Call].MethodName, [Call].InArgs)
+        Dim [Call] As IMethodCallMessage = Message, Result = Answer([Call].MethodName, [Call].InArgs)
         Dim Type = CType([Call].MethodBase, Reflection.MethodInfo).ReturnType
         If Result Is Nothing AndAlso Type.IsValueType AndAlso Type IsNot GetType(Void) Then Result = Activator.CreateInstance(Type)
         Return New ReturnMessage(Result, Nothing, 0, [Call].LogicalCallContext, [Call]) : End Function
