@@ -1,5 +1,3 @@
-Imports Microsoft.VisualBasic.ApplicationServices
-
 ''' <summary>
 ''' Snappit's jobs, through its forms as the application framework joins them. Capture and Save As
 ''' run with the browser-engine stand-in (MONO_BROWSER_ENGINE=webkit) on a page that the test writes.
