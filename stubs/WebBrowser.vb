@@ -1,7 +1,8 @@
 ' A stand-in for a browser engine, not a browser. Mono's WebBrowser control loads this assembly
 ' (mono-webkit) when MONO_BROWSER_ENGINE=webkit. It fetches the page with the framework's WebClient,
 ' lays its text out as plain lines (tags dropped, entities decoded) and paints them on the control's
-' Paint event. A page that cannot be fetched is laid out as its error message.
+' Paint event. A page that cannot be fetched is laid out as its error message. The body is as wide as
+' the control or its widest line, and as high as its lines: an empty page has an empty body.
 
 ''' <summary>
 ''' The engine the control creates. Visual Basic cannot implement IWebBrowser, so the class is
@@ -49,8 +50,8 @@ Friend Class Engine
             Case "get_Document" : Return Document
             Case "get_Body" : Return Body
             Case "get_Url" : Return Address
-            Case "get_ScrollWidth" : Return Math.Max(Control.Width, Aggregate Line In Lines Into Max(TextRenderer.MeasureText(Line, Control.Font).Width + 16))
-            Case "get_ScrollHeight" : Return Math.Max(Control.Height, Lines.Length * Control.Font.Height + 16)
+            Case "get_ScrollWidth" : Return Math.Max(Control.Width, Lines.Select(Function(Line) TextRenderer.MeasureText(Line, Control.Font).Width + 16).DefaultIfEmpty.Max)
+            Case "get_ScrollHeight" : Return If(Lines.Length = 0, 0, Lines.Length * Control.Font.Height + 16)
         End Select
         Return Nothing : End Function
 
