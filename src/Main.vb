@@ -19,6 +19,7 @@ Public Class Main
 
     '// Take image
     Private Sub GoButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GoButton.Click
+        If Me.PreviewPictureBox.Image IsNot Nothing Then : Me.PreviewPictureBox.Image.Dispose() : End If
         Me.PreviewPictureBox.Image = Nothing
         ' Shrinks the form back to the URL row and progress bar, hiding the old preview. The
         ' completion handler grows it again.
@@ -43,9 +44,11 @@ Public Class Main
         While Not Me.Height = 478 : Me.Height += 1 : End While
         Dim ResImg As Bitmap, Width, Height As Integer
         ' The full scroll size replaces the 331x360 viewport, so DrawToBitmap captures the whole
-        ' page.
+        ' page. A document with no body or an empty one leaves no preview.
+        If Me.CaptureBrowser.Document Is Nothing OrElse Me.CaptureBrowser.Document.Body Is Nothing Then : Me.LoadProgress.Visible = False : Exit Sub : End If
         Width = Me.CaptureBrowser.Document.Body.ScrollRectangle.Width
         Height = Me.CaptureBrowser.Document.Body.ScrollRectangle.Height
+        If Width = 0 OrElse Height = 0 Then : Me.LoadProgress.Visible = False : Exit Sub : End If
         Me.CaptureBrowser.Width = Width : Me.CaptureBrowser.Height = Height
         ResImg = New Bitmap(Width, Height)
         Me.CaptureBrowser.DrawToBitmap(ResImg, New Rectangle(0, 0, Width, Height))
@@ -63,11 +66,11 @@ Public Class Main
             Dim SFD As New SaveFileDialog : SFD.Title = "Save As..." : SFD.Filter = "JPEG|*.JPEG" : If SFD.ShowDialog = Windows.Forms.DialogResult.OK Then
                 ' With no capture, Image is Nothing and the message below is shown.
                 Me.PreviewPictureBox.Image.Save(SFD.FileName, System.Drawing.Imaging.ImageFormat.Jpeg)
-            End If
+            End If : SFD.Dispose()
             '//
 
         Catch ex As Exception
-            MsgBox("Please, take a screen!", MsgBoxStyle.Critical, "Error") : End Try
+            MsgBox(If(Me.PreviewPictureBox.Image Is Nothing, "Please, take a screen!", ex.Message), MsgBoxStyle.Critical, "Error") : End Try
 
     End Sub
 

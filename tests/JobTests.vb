@@ -5,9 +5,11 @@
 Public Class JobTests
 
     Private Shared ReadOnly Page As String = IO.Path.Combine(IO.Path.GetTempPath, "snappit-page.html")
+    Private Shared ReadOnly EmptyPage As String = IO.Path.Combine(IO.Path.GetTempPath, "snappit-empty.html")
 
     Shared Sub New()
         IO.File.WriteAllText(Page, "<html><body><h1>Snappit &amp; its page</h1>" & vbLf & "<p>First line</p>" & vbLf & "<p>Second line</p></body></html>")
+        IO.File.WriteAllText(EmptyPage, String.Empty)
     End Sub
 
     <Fact> Public Sub StartShowsSplashThenMain()
@@ -70,11 +72,16 @@ Public Class JobTests
             Form.Show()
             Capture(Form)
             Dim Shot As Bitmap = Form.PreviewPictureBox.Image
+            Assert.NotNull(Shot)
             Assert.Equal(Form.CaptureBrowser.Document.Body.ScrollRectangle.Size, Shot.Size)
             Assert.Equal(Form.CaptureBrowser.Size, Shot.Size)
             Assert.True(Enumerable.Range(0, Shot.Width * Shot.Height).Any(Function(i) Shot.GetPixel(i Mod Shot.Width, i \ Shot.Width).GetBrightness < 0.5))
             Assert.Equal(478, Form.Height)
             Assert.Equal(100, Form.LoadProgress.Value)
+            Assert.False(Form.LoadProgress.Visible)
+            '// An empty page has nothing to draw: the preview stays empty and the bar hides
+            Capture(Form, EmptyPage)
+            Assert.Null(Form.PreviewPictureBox.Image)
             Assert.False(Form.LoadProgress.Visible)
         End Using
     End Sub
@@ -86,6 +93,7 @@ Public Class JobTests
             Assert.Equal("Please, take a screen!", SaveAs(Form, File))
             Assert.False(IO.File.Exists(File))
             Capture(Form)
+            Assert.NotNull(Form.PreviewPictureBox.Image)
             Assert.Null(SaveAs(Form, File))
             Using Saved = Image.FromFile(File)
                 Assert.Equal(Imaging.ImageFormat.Jpeg, Saved.RawFormat)
@@ -99,15 +107,14 @@ Public Class JobTests
         GetType(Control).GetMethod(Handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Control, {EventArgs.Empty})
     End Sub
 
-    '// Types the page's address, presses Go and waits for the preview
-    Private Shared Sub Capture(ByVal Form As Main)
-        Form.UrlTextBox.Text = New Uri(Page).AbsoluteUri
+    '// Types the page's address, presses Go and waits for the progress bar to hide
+    Private Shared Sub Capture(ByVal Form As Main, Optional ByVal Address As String = Nothing)
+        Form.UrlTextBox.Text = New Uri(If(Address, Page)).AbsoluteUri
         Form.GoButton.PerformClick()
         Dim Until = Now.AddSeconds(20)
-        While Form.PreviewPictureBox.Image Is Nothing AndAlso Now < Until
+        While Form.LoadProgress.Visible AndAlso Now < Until
             Application.DoEvents() : Threading.Thread.Sleep(10)
         End While
-        Assert.NotNull(Form.PreviewPictureBox.Image)
     End Sub
 
     '// File > Save As... answering the file dialog with File; gives the text of a message box, if one came
